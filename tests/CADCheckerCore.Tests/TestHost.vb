@@ -31,11 +31,11 @@ Friend Module TestHost
         Call New MyPlugin().Initialize()
     End Sub
 
-    ''' <summary>Runs act on the form of type T once it is shown by the modal loop of this thread.</summary>
-    Sub WhenShown(Of T As Form)(act As Action(Of T))
+    ''' <summary>Runs act on the form of type T, with that title if one is given, once the modal loop of this thread shows it.</summary>
+    Sub WhenShown(Of T As Form)(act As Action(Of T), Optional title As String = Nothing)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   Dim frm As T = Application.OpenForms.OfType(Of T).FirstOrDefault
+                                   Dim frm As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) title Is Nothing OrElse f.Text = title)
                                    If frm IsNot Nothing AndAlso frm.Visible Then
                                        timer.Dispose()
                                        act(frm)
