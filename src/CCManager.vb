@@ -54,8 +54,46 @@ Public Class CCManager
 
     <CommandMethod("CCCHECK")>
     Public Shared Sub CCCheck()
-        Manager.RunCheck()
+        If Manager.IsLicensed() Then Manager.RunCheck()
     End Sub
+
+    ''' <summary>
+    ''' Registered when the stored unlock code is valid for this machine; else LicenseForm in the
+    ''' trial state, 30 days from the first use, where Continue goes on and a valid code registers.
+    ''' </summary>
+    Friend Function IsLicensed() As Boolean
+        If IsValidUnlockCode(RegistryFuncs.GetSetting("HKEY_CURRENT_USER", "", "UnlockCode", True)) Then Return True
+
+        ' "" (no key yet) and "0" (no value yet) both mean the trial has not started.
+        Dim startDate As String = RegistryFuncs.GetSetting("HKEY_CURRENT_USER", "", "TrialStart", True)
+        If startDate = "" OrElse startDate = "0" Then
+            startDate = Format(Date.Today, "yyyy-MM-dd")
+            RegistryFuncs.SaveSetting("HKEY_CURRENT_USER", "", "TrialStart", startDate, True)
+        End If
+        Dim daysLeft As Integer = Math.Max(0, 30 - (Date.Today - Date.ParseExact(startDate, "yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture)).Days)
+
+        Dim frm As New LicenseForm
+        frm.SetStartUpState("Trial", daysLeft, mInit, mPassCode)
+        frm.ShowDialog()
+        Select Case frm.GetEndState
+            Case "ContinueTrial"
+                Return True
+            Case "Register"
+                If IsValidUnlockCode(frm.GetUnlockCode) Then
+                    RegistryFuncs.SaveSetting("HKEY_CURRENT_USER", "", "UnlockCode", frm.GetUnlockCode, True)
+                    Return True
+                End If
+                MsgBox("The unlock code is not valid for this computer.", MsgBoxStyle.Exclamation, "CAD Checker")
+        End Select
+        Return False
+    End Function
+
+    ''' <summary>Valid when it decrypts to "REG-" and this machine's string, built as LicenseForm builds it.</summary>
+    Private Function IsValidUnlockCode(code As String) As Boolean
+        Dim lic As New LicFunctions
+        Dim machine As String = "DRV-" & lic.GetDriveSerialNumber.Trim & "MAC-" & lic.GetMacAddress.Trim & "PCN-" & Environment.MachineName.Trim
+        Return lic.Decrypt(code, mPassCode, mInit) = "REG-" & machine
+    End Function
 
     ''' <summary>
     ''' Each module checks the active drawing in ToolbarOrder while ProgressForm runs on a thread of

@@ -17,6 +17,7 @@ Public Class CheckTests
     End Sub
 
     Private Shared Function CheckReport() As String
+        WhenShown(Of LicenseForm)(Sub(frm) frm.btnExit.PerformClick())
         WhenShown(Of ReportForm)(Sub(frm) frm.Close())
         CCManager.CCCheck()
         Return IO.File.ReadAllText(ReportFile)

@@ -23,10 +23,14 @@ Friend Module TestHost
         Return folder
     End Function
 
-    ''' <summary>The add-in loaded, as acad.exe loads it, in a new install folder; settings at their defaults.</summary>
+    ''' <summary>
+    ''' The add-in loaded, as acad.exe loads it, in a new install folder; settings at their defaults
+    ''' and no licence data yet.
+    ''' </summary>
     Sub LoadAddIn()
         EnterInstallFolder()
         CADChecker.Core.My.Settings.Reset()
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\LicSecData\CC", False)
         Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("TRUSTEDPATHS", "")
         Call New MyPlugin().Initialize()
     End Sub
