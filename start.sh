@@ -4,7 +4,7 @@
 # stand-in, there with the add-in.
 set -e
 cd "$(dirname "$0")"
-dotnet build src/CADCheckerCore.vbproj -nologo -v q -clp:ErrorsOnly >&2
+build=$(dotnet build src/CADCheckerCore.vbproj -nologo -v q 2>&1) || { echo "$build" >&2; exit 1; }
 mkdir -p run
 for f in $(cd install && find . -type f); do
   name="${f#./}"
