@@ -6,8 +6,7 @@ Public Class CheckTests
     Private Const ReportFile As String = "C:\ProgramData\Telsatra\CadChecker\Reports/Plan.html"
 
     Public Sub New()
-        LoadAddIn()
-        Application.DocumentManager.MdiActiveDocument = New Document("Plan.dwg")
+        LoadAddIn("Plan.dwg")
     End Sub
 
     Private Shared Sub AddLayers(ParamArray names() As String)

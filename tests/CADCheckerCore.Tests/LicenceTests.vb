@@ -1,12 +1,9 @@
-Imports Autodesk.AutoCAD.ApplicationServices
-
 Public Class LicenceTests
 
     Private Const ReportFile As String = "C:\ProgramData\Telsatra\CadChecker\Reports/Licence.html"
 
     Public Sub New()
-        LoadAddIn()
-        Application.DocumentManager.MdiActiveDocument = New Document("Licence.dwg")
+        LoadAddIn("Licence.dwg")
     End Sub
 
     Private Shared Function Stored(name As String) As String

@@ -25,14 +25,15 @@ Friend Module TestHost
 
     ''' <summary>
     ''' The add-in loaded, as acad.exe loads it, in a new install folder; settings at their defaults
-    ''' and no licence data yet.
+    ''' and no licence data yet, with a new drawing of that name open.
     ''' </summary>
-    Sub LoadAddIn()
+    Sub LoadAddIn(Optional drawingName As String = "Drawing1.dwg")
         EnterInstallFolder()
         CADChecker.Core.My.Settings.Reset()
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\LicSecData\CC", False)
         Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("TRUSTEDPATHS", "")
         Call New MyPlugin().Initialize()
+        Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument = New Autodesk.AutoCAD.ApplicationServices.Document(drawingName)
     End Sub
 
     ''' <summary>Runs act on the form of type T, with that title if one is given, once the modal loop of this thread shows it.</summary>
