@@ -47,7 +47,7 @@ Public Class OptionsForm
 
                     ' Get options for each module from the options file
                     Dim setList As IEnumerable(Of XElement) = From xele In xd.Root.Elements Where xele.Name = "Options" _
-                                                Where xele.Attribute("module").Value = mName _
+                                                Where CStr(xele.Attribute("module")) = mName _
                                                 Select xele
 
                     ' Only the first root Options element whose module attribute matches the
@@ -171,6 +171,9 @@ Public Class OptionsForm
                     For Each mChk As IChecker In (From chk In CCManager.Manager.Modules.Values Where Not chk.Options Is Nothing Order By chk.ToolbarOrder Select chk)
                         CType(mChk.Options, IOptions).AllowEdit()
                     Next
+                Else
+                    ' A wrong password unticks the box, and the outer Else runs ClearEdit.
+                    chkEditData.Checked = False
                 End If
             Else
                 ' Unchecking raises CheckedChanged again, so the Else branch also runs ClearEdit.

@@ -64,7 +64,9 @@ Partial Public Class ProgressForm
         ' Five dots, each 40 degrees behind the last and lighter by dividing by 0.8: 36,60,131
         ' becomes 45,75,164; blue is capped at 255.
         For I As Integer = 0 To 4
-            e.Graphics.FillEllipse(New SolidBrush(pcolor), prect)
+            Using brush As New SolidBrush(pcolor)
+                e.Graphics.FillEllipse(brush, prect)
+            End Using
             e.Graphics.DrawEllipse(Pens.Black, prect)
             e.Graphics.RotateTransform(-40)
             pcolor = Color.FromArgb(CInt(pcolor.R / 0.8), CInt(pcolor.G / 0.8), CInt(If(pcolor.B / 0.8 > 255, 255, pcolor.B / 0.8)))

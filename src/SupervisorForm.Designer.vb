@@ -43,6 +43,7 @@ Partial Class SupervisorForm
         Me.txtPassword.Name = "txtPassword"
         Me.txtPassword.Size = New System.Drawing.Size(374, 20)
         Me.txtPassword.TabIndex = 1
+        Me.txtPassword.UseSystemPasswordChar = True
         '
         'btnCancel
         '

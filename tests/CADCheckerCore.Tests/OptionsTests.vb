@@ -16,11 +16,16 @@ Public Class OptionsTests
         Return frm.Controls.Find(name, True).Single
     End Function
 
-    ''' <summary>Shows the options as CCOPTIONS does, with Edit Data switched on by the given password.</summary>
-    Private Shared Sub ShowOptions(password As String, act As Action(Of OptionsForm))
+    ''' <summary>
+    ''' Shows the options as CCOPTIONS does, with Edit Data switched on by the given password;
+    ''' True when the password box hid what was typed.
+    ''' </summary>
+    Private Shared Function ShowOptions(password As String, act As Action(Of OptionsForm)) As Boolean
+        Dim masked As Boolean = False
         WhenShown(Of OptionsForm)(Sub(frm)
                                       frm.chkEditData.Checked = False
                                       WhenShown(Of SupervisorForm)(Sub(sv)
+                                                                       masked = sv.txtPassword.UseSystemPasswordChar
                                                                        sv.txtPassword.Text = password
                                                                        sv.btnOK.PerformClick()
                                                                    End Sub)
@@ -28,7 +33,8 @@ Public Class OptionsTests
                                       act(frm)
                                   End Sub)
         CCManager.CCShowOptions()
-    End Sub
+        Return masked
+    End Function
 
     <Fact>
     Public Sub EditedOptionsAreSavedToTheFileAndTheSettings()
@@ -49,13 +55,16 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
-    Public Sub AWrongPasswordLeavesTheLayersReadOnly()
-        Dim readOnlyShown As Boolean = False
-        ShowOptions("wrong", Sub(frm)
-                                 readOnlyShown = LayerList.ReadOnly
-                                 frm.Close()
-                             End Sub)
+    Public Sub AWrongPasswordLeavesTheLayersReadOnlyAndEditDataUnticked()
+        Dim readOnlyShown As Boolean = False, editTicked As Boolean = True
+        Dim masked As Boolean = ShowOptions("wrong", Sub(frm)
+                                                         readOnlyShown = LayerList.ReadOnly
+                                                         editTicked = frm.chkEditData.Checked
+                                                         frm.Close()
+                                                     End Sub)
         Assert.True(readOnlyShown)
+        Assert.False(editTicked)
+        Assert.True(masked)
     End Sub
 
     <Fact>
