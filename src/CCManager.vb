@@ -150,7 +150,6 @@ Public Class CCManager
         Try
             Process.Start("C:\ProgramData\Telsatra\CadChecker\CADChecker_User_Guide.pdf", "/A ""nameddest=" & topic & """")
         Catch ex As Exception
-            Dim errorMessage As String = ex.Message
         End Try
     End Sub
 

@@ -51,7 +51,6 @@ Public Class MyPlugin
 
         Catch ex As Exception
             ' Any error ends Initialize without a message, and the add-in still loads.
-            Dim errorMessage As String = ex.Message
         End Try
     End Sub
 
@@ -115,7 +114,6 @@ Public Class MyPlugin
 
         Catch ex As Exception
             ' A failure skips the remaining copies but does not reach Initialize.
-            Dim errorMessage As String = ex.Message
         End Try
     End Sub
 

@@ -61,7 +61,6 @@ Public Class OptionsForm
                 Next
             End If
         Catch ex As Exception
-            Dim msg As String = ex.Message
         End Try
     End Sub
 
@@ -139,7 +138,6 @@ Public Class OptionsForm
                 txtReportsFolder.Text = FolderBrowserDialog.SelectedPath
             End If
         Catch ex As Exception
-            Dim msg As String = ex.Message
         End Try
     End Sub
 
