@@ -39,9 +39,6 @@ Public Class OptionsForm
                 Dim xd As XDocument
                 xd = XDocument.Load(txtConfigFile.Text)
 
-                Dim mEdit As Boolean = False
-                If chkEditData.Checked Then mEdit = True
-
                 For Each chk As IChecker In (From c In CCManager.Manager.Modules.Values Where Not c.Options Is Nothing Order By c.ToolbarOrder Select c)
                     Dim mName As String = chk.Name
 
@@ -56,7 +53,7 @@ Public Class OptionsForm
                     If setList.Count > 0 Then
                         ' The edit flag lets each module know whether supervisor editing is
                         ' currently switched on.
-                        CType(chk.Options, IOptions).LoadOptions(setList.First, xd, mEdit)
+                        CType(chk.Options, IOptions).LoadOptions(setList.First, xd, chkEditData.Checked)
                     End If
                 Next
             End If
