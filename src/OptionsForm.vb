@@ -184,7 +184,7 @@ Public Class OptionsForm
         End If
     End Sub
 
-    Public Sub Allowedit()
+    Public Sub AllowEdit()
 
     End Sub
     Public Sub ClearEdit()
