@@ -31,7 +31,7 @@ Public Class MyPlugin
             End If
 
             ' Make sure our Standards folder is in the TRUSTEDPATHS variable
-            Dim trusted As String = (Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("TRUSTEDPATHS")).ToString
+            Dim trusted As String = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("TRUSTEDPATHS").ToString
             Dim writeMe As Boolean = False
             ' An empty list gets the folder plus a trailing separator; a non-empty list gets it
             ' appended after a separator.
