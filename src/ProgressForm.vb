@@ -1,6 +1,4 @@
 Partial Public Class ProgressForm
-
-    Inherits System.Windows.Forms.Form
     Private curAngle As Integer
 
 #Region "Form Events"
